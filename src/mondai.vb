@@ -157,4 +157,14 @@ L2:
         End Select
         qx = qxx : qy = qyy
     End Sub
+
+    'low以上high未満の整数
+    Function randsu(ByVal low As Double, ByVal high As Double) As Integer
+        Return Int(Rnd() * (high - low)) + low
+    End Function
+
+    '位ごとの下限lowから上限highまでの整数（空欄は0）
+    Function randsuM(ByVal low As String, ByVal high As String) As Integer
+        Return Int(Rnd() * (Val(high) - Val(low) + 1)) + Val(low)
+    End Function
 End Class
