@@ -39,19 +39,19 @@ Public Class F1Tests
                 Select New Integer() {CInt(m.Groups(1).Value), CInt(m.Groups(2).Value)}).ToList()
     End Function
 
-    ' print で新しくできたPDF（CUPS-PDFはホームのPDF/に書く）の文字
+    ' print の後に書かれ、大きさの変わらなくなったPDF（CUPS-PDFはホームのPDF/に書く）の文字
     Function PrintedText(ByVal print As Action) As String
         Dim dir = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim old = If(IO.Directory.Exists(dir), IO.Directory.GetFiles(dir), New String() {})
+        Dim start = Now, size = -1L
         print()
         For i = 1 To 60
             Threading.Thread.Sleep(500)
-            Dim added = If(IO.Directory.Exists(dir), IO.Directory.GetFiles(dir, "*.pdf").Except(old).ToArray(), old)
-            If added.Length > 0 Then
-                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & added(0) & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim text = p.StandardOutput.ReadToEnd() : p.WaitForExit()
-                If p.ExitCode = 0 Then Return text
+            Dim pdf = If(IO.Directory.Exists(dir), New IO.DirectoryInfo(dir).GetFiles("*.pdf"), {}).FirstOrDefault(Function(x) x.LastWriteTime >= start)
+            If pdf IsNot Nothing AndAlso pdf.Length = size Then
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Return p.StandardOutput.ReadToEnd()
             End If
+            size = If(pdf Is Nothing, -1, pdf.Length)
         Next
         Return ""
     End Function
