@@ -56,16 +56,23 @@ Public Class F1Tests
         Return ""
     End Function
 
-    ' プログラムの開始 (My.Application.Run) で開いたF1に act を行ってから閉じる
-    Sub StartAndClose(ByVal act As Action(Of F1))
+    ' 次に回るメッセージループ（Run やダイアログ）の中で一度だけ act を行う
+    Sub Soon(ByVal act As Action)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                t.Stop()
-                               Dim f = Application.OpenForms.OfType(Of F1).Single()
-                               act(f)
-                               f.Close()
+                               act()
                            End Sub
         t.Start()
+    End Sub
+
+    ' プログラムの開始 (My.Application.Run) で開いたF1に act を行ってから閉じる
+    Sub StartAndClose(ByVal act As Action(Of F1))
+        Soon(Sub()
+                 Dim f = Application.OpenForms.OfType(Of F1).Single()
+                 act(f)
+                 f.Close()
+             End Sub)
         My.MyProject.Application.Run(New String() {})
     End Sub
 
@@ -156,12 +163,7 @@ Public Class F1Tests
     <Fact>
     Sub PrintThroughDialogAndDirectly()
         Dim f = Sheet("足し算")
-        Dim t As New Timer With {.Interval = 500}
-        AddHandler t.Tick, Sub()
-                               t.Stop()
-                               Application.OpenForms(Application.OpenForms.Count - 1).AcceptButton.PerformClick()
-                           End Sub
-        t.Start()
+        Soon(Sub() Application.OpenForms(Application.OpenForms.Count - 1).AcceptButton.PerformClick())
         Dim dialog = PrintedText(AddressOf f.Button2.PerformClick)
         Assert.Contains("テスト(#", dialog)
         Assert.Equal(10, Problems({dialog}).Count)
