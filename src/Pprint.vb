@@ -155,11 +155,13 @@ Public Class Pprint
                 Dim Hed3 As New Font("ＭＳ ゴシック", 60 * bai)
                 eg.DrawString("こたえ：" & outsU, Hed3, Brushes.Black, 30 * bai, 1550 * bai)
                 eg.DrawString("        " & outsD, Hed3, Brushes.Black, 30 * bai, 1580 * bai)
+                Hed3.Dispose()
             End If
         Catch ex As Exception
             MsgBox("gprint " & ex.Message)
         End Try
         Hed.Dispose()
+        Hed2.Dispose()
     End Sub
 
 End Class

@@ -91,6 +91,8 @@ Public Class graph
 
             End Select
         End If
+        font.Dispose()
+        gline.Dispose()
 
     End Sub
 

@@ -75,11 +75,14 @@ L0:
                                 yv = 10 ^ (yketasu)
                             ElseIf qxx(C) > 10 ^ (yketasu - 1) Then
                                 yv = qxx(C)
-                            Else : MsgBox("引く数の桁数の確認をしてください")
+                            Else : MsgBox("引く数の桁数の確認をしてください") : Exit Sub
                             End If
                             qyy(C) = randsu((10 ^ (yketasu - 1) + 1), yv)
                         Else
                             Do
+                                ' Each draw counts toward the limit above, so ranges where x never
+                                ' exceeds y end in its message.
+                                A += 1 : If A > 1000 Then GoTo L1
                                 qxx(C) = randsuM(F1.xl1000.Text, F1.xh1000.Text) * 1000 _
                                 + randsuM(F1.xl100.Text, F1.xh100.Text) * 100 + randsuM(F1.xl10.Text, F1.xh10.Text) * 10 _
                                 + randsuM(F1.xl.Text, F1.xh.Text)
@@ -137,6 +140,8 @@ L3:
                                 qyy(C) = randsuM(F1.yl1000.Text, F1.yh1000.Text) * 1000 _
                                 + randsuM(F1.yl100.Text, F1.yh100.Text) * 100 + randsuM(F1.yl10.Text, F1.yh10.Text) * 10 _
                                 + randsuM(F1.yl.Text, F1.yh.Text)
+                                ' A zero divisor is drawn again and counts toward the limit above.
+                                If qyy(C) = 0 Then A += 1 : GoTo L2
                             Loop While qxx(C) Mod qyy(C) <> 0
                             F1.ComboBox3.Text = Int(Math.Log10(qxx(C))) + 1
                             F1.ComboBox4.Text = Int(Math.Log10(qyy(C))) + 1

@@ -66,6 +66,20 @@ Public Class F1Tests
         t.Start()
     End Sub
 
+    ' act の間に開いたメッセージボックス（F1 以外のフォーム）を閉じ、その数を返す
+    Function MessagesDuring(ByVal act As Action) As Integer
+        Dim n = 0, t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) Not TypeOf x Is F1).ToArray()
+                                   m.Close() : n += 1
+                               Next
+                           End Sub
+        t.Start()
+        act()
+        t.Dispose()
+        Return n
+    End Function
+
     ' プログラムの開始 (My.Application.Run) で開いたF1に act を行ってから閉じる
     Sub StartAndClose(ByVal act As Action(Of F1))
         Soon(Sub()
@@ -135,6 +149,16 @@ Public Class F1Tests
         Assert.Equal({5, 6}, places(Function(p) p(0) Mod 10))
         Assert.Equal({1, 2}, places(Function(p) p(1) \ 10))
         Assert.Equal("4", f.ComboBox3.Text) : Assert.Equal("2", f.ComboBox4.Text)
+        ' 割る数の範囲に0があっても0では割らない
+        f.ComboBox2.Text = "割り算" : f.yl10.Text = "" : f.yh10.Text = "" : f.yh.Text = "2"
+        Assert.Equal(0, MessagesDuring(Sub() ps = Problems(Preview(f).Texts)))
+        Assert.Equal(20, ps.Count)
+        Assert.All(ps, Sub(p) Assert.Equal(0, p(0) Mod p(1)))
+        ' 上の数がいつも下の数以下の引き算は、作れないと知らせて終わる
+        f.ComboBox2.Text = "引き算" : f.yl1000.Text = "9" : f.yh1000.Text = "9"
+        Dim qx() As Integer = Nothing, qy() As Integer = Nothing
+        Assert.NotEqual(0, MessagesDuring(Sub() Call New mondai(4, 4, 20).Qxy(qx, qy)))
+        Assert.Null(qx)
     End Sub
 
     <Fact>
