@@ -20,44 +20,41 @@ Public Class graph
     ''' </summary>
     Public Sub disp(ByVal g)
 
-        Dim flen As Boolean = True
-        Const huge As Single = 1
         Dim k As Single
-        Dim point As String
+        Dim kigou As String
         Dim font As New Font("ＭＳ ゴシック", Val(F1.TextBox3.Text))
         Dim hosyo As Single
-        Dim i, jshita As Integer
+        Dim jshita As Integer
         Dim gline As New Pen(Color.Black)
-        gline.Width = huge * bai
+        gline.Width = bai
         k = 30 * bai
         tate_haba = 30 * bai
         yoko_haba = 30 * bai
-        ' i is still 0 here, so x2 is x + 30 * bai.
-        Dim x2 As Single = x + i * yoko_haba + k
+        Dim x2 As Single = x + k
         Dim y2 As Single = y + tate_haba * 5
 
         ' Spacing follows font size; with size 25 and bai 1, hosyo is 60.
         hosyo = Val(F1.TextBox3.Text) / 25 * tate_haba * 2
 
         If F1.CheckBox1.Checked = False Then
-            ' An unmatched operation leaves point as Nothing, which concatenates as empty text.
+            ' An unmatched operation leaves kigou as Nothing, which concatenates as empty text.
             Select Case F1.ComboBox2.Text
                 Case "足し算"
-                    point = "＋"
+                    kigou = "＋"
                 Case "引き算"
-                    point = "－"
+                    kigou = "－"
                 Case "掛け算"
-                    point = "×"
+                    kigou = "×"
                 Case "割り算"
-                    point = "÷"
+                    kigou = "÷"
             End Select
 
             ' Str puts a space before non-negative numbers, and the padding lets Right align them
             ' to the chosen width; longer numbers lose leading digits, and num above 99 keeps only
             ' two.
-            g.DrawString("(" & Right(Str(num), 2) & ")  " & Right("        " & Str(mmx), Val(F1.ComboBox3.Text)) & point & Right("        " & Str(mmy), Val(F1.ComboBox4.Text)) & "＝", font, Brushes.Black, x2, y2)
+            g.DrawString("(" & Right(Str(num), 2) & ")  " & Right("        " & Str(mmx), Val(F1.ComboBox3.Text)) & kigou & Right("        " & Str(mmy), Val(F1.ComboBox4.Text)) & "＝", font, Brushes.Black, x2, y2)
 
-        ElseIf F1.CheckBox1.Checked = flen Then
+        ElseIf F1.CheckBox1.Checked Then
             Select Case F1.ComboBox2.Text
                 Case "足し算"
 
