@@ -69,43 +69,43 @@ Public Class Pprint
         Dim semy As Single
         Dim tox As Integer
         Dim toy As Integer
-        Dim mm As String
+        Dim kotae As String
         Dim outsU As String
         Dim outsD As String
-        Dim PyYC As Integer
-        Dim Pyp As Integer
+        Dim gyosu As Integer
+        Dim retusu As Integer
 
-        Pyp = Val(F1.TextBox1.Text)
-        PyYC = Val(F1.TextBox2.Text)
+        retusu = Val(F1.TextBox1.Text)
+        gyosu = Val(F1.TextBox2.Text)
         ' The grid spacing is in layout units. For example, 5 columns give 550 / 5 * 2 = 220,
         ' which is 39.6 mm after scaling by 0.18.
-        semx = 550 / Pyp * 2
-        semy = 500 / PyYC * 3
+        semx = 550 / retusu * 2
+        semy = 500 / gyosu * 3
         Dim Hed As New Font("ＭＳ ゴシック", 80 * bai)
         Dim Hed2 As New Font("ＭＳ ゴシック", 40 * bai)
 
         Dim Newgraph() As graph
         ' The upper bound is the cell count, so one spare element stays unused.
-        ReDim Newgraph(PyYC * Pyp)
+        ReDim Newgraph(gyosu * retusu)
 
-        Dim shpstr As String
+        Dim daimei As String
         Try
-            shpstr = IO.Path.GetFileName(F1.ComboBox1.Text)
+            daimei = IO.Path.GetFileName(F1.ComboBox1.Text)
             ' This drops the last four characters, taken as the extension. A name shorter than
             ' that throws, and the title is then left empty.
-            shpstr = Microsoft.VisualBasic.Left(shpstr, Microsoft.VisualBasic.Len(shpstr) - 4)
+            daimei = Microsoft.VisualBasic.Left(daimei, Microsoft.VisualBasic.Len(daimei) - 4)
         Catch ex As Exception
-            shpstr = ""
+            daimei = ""
         End Try
 
         Dim pAx() As Integer, pAy() As Integer
         Try
-            eg.DrawString(shpstr & "(#" & Str(Int(Rnd() * 100)).Trim & ") " & Today, Hed, Brushes.Black, 70 * bai, 30 * bai)
+            eg.DrawString(daimei & "(#" & Str(Int(Rnd() * 100)).Trim & ") " & Today, Hed, Brushes.Black, 70 * bai, 30 * bai)
             eg.DrawString(F1.TextBox4.Text, Hed2, Brushes.Black, 800 * bai, 30 * bai)
 
-            Dim shp1 As New mondai(Val(F1.ComboBox3.Text), Val(F1.ComboBox4.Text), PyYC * Pyp)
+            Dim mondai1 As New mondai(Val(F1.ComboBox3.Text), Val(F1.ComboBox4.Text), gyosu * retusu)
 
-            shp1.Qxy(pAx, pAy)
+            mondai1.Qxy(pAx, pAy)
 
             ' With flgP False (preview, or a dialog print before any direct print) the new
             ' problems are saved for later direct printing.
@@ -116,38 +116,38 @@ Public Class Pprint
             End If
             outsU = ""
             outsD = ""
-            For toy = 0 To PyYC - 1
-                For tox = 0 To Pyp - 1
-                    Newgraph(toy * Pyp + tox) = New graph(1, 10)
-                    Newgraph(toy * Pyp + tox).bai = bai
-                    Newgraph(toy * Pyp + tox).x = (tox * semx + 30) * bai
-                    Newgraph(toy * Pyp + tox).y = (toy * semy - 20) * bai
-                    Newgraph(toy * Pyp + tox).num = toy * Pyp + tox + 1
+            For toy = 0 To gyosu - 1
+                For tox = 0 To retusu - 1
+                    Newgraph(toy * retusu + tox) = New graph(1, 10)
+                    Newgraph(toy * retusu + tox).bai = bai
+                    Newgraph(toy * retusu + tox).x = (tox * semx + 30) * bai
+                    Newgraph(toy * retusu + tox).y = (toy * semy - 20) * bai
+                    Newgraph(toy * retusu + tox).num = toy * retusu + tox + 1
                     If flgP Then
-                        Newgraph(toy * Pyp + tox).mmx = pqx(toy * Pyp + tox)
-                        Newgraph(toy * Pyp + tox).mmy = pqy(toy * Pyp + tox)
+                        Newgraph(toy * retusu + tox).mmx = pqx(toy * retusu + tox)
+                        Newgraph(toy * retusu + tox).mmy = pqy(toy * retusu + tox)
                     Else
-                        Newgraph(toy * Pyp + tox).mmx = pAx(toy * Pyp + tox)
-                        Newgraph(toy * Pyp + tox).mmy = pAy(toy * Pyp + tox)
+                        Newgraph(toy * retusu + tox).mmx = pAx(toy * retusu + tox)
+                        Newgraph(toy * retusu + tox).mmy = pAy(toy * retusu + tox)
                     End If
-                    Newgraph(toy * Pyp + tox).disp(eg)
+                    Newgraph(toy * retusu + tox).disp(eg)
                     Select Case F1.ComboBox2.Text '+  -  *  /
                         Case "足し算"
-                            mm = Str(Newgraph(toy * Pyp + tox).mmx + Newgraph(toy * Pyp + tox).mmy)
+                            kotae = Str(Newgraph(toy * retusu + tox).mmx + Newgraph(toy * retusu + tox).mmy)
                         Case "引き算"
-                            mm = Str(Newgraph(toy * Pyp + tox).mmx - Newgraph(toy * Pyp + tox).mmy)
+                            kotae = Str(Newgraph(toy * retusu + tox).mmx - Newgraph(toy * retusu + tox).mmy)
                         Case "掛け算"
-                            mm = Str(Newgraph(toy * Pyp + tox).mmx * Newgraph(toy * Pyp + tox).mmy)
+                            kotae = Str(Newgraph(toy * retusu + tox).mmx * Newgraph(toy * retusu + tox).mmy)
                         Case "割り算"
-                            mm = Str(Newgraph(toy * Pyp + tox).mmx / Newgraph(toy * Pyp + tox).mmy)
+                            kotae = Str(Newgraph(toy * retusu + tox).mmx / Newgraph(toy * retusu + tox).mmy)
                     End Select
 
                     ' Rows past the middle go to the second answer line. With 10 rows, rows 6 to 9
                     ' go there and row 5 stays on the first line.
-                    If toy > PyYC / 2 Then
-                        outsD = outsD & " (" & Str(toy * Pyp + tox + 1).Trim & ")" & mm.Trim
+                    If toy > gyosu / 2 Then
+                        outsD = outsD & " (" & Str(toy * retusu + tox + 1).Trim & ")" & kotae.Trim
                     Else
-                        outsU = outsU & " (" & Str(toy * Pyp + tox + 1).Trim & ")" & mm.Trim
+                        outsU = outsU & " (" & Str(toy * retusu + tox + 1).Trim & ")" & kotae.Trim
                     End If
                 Next
             Next
