@@ -126,7 +126,7 @@ L3:
                             Do
                                 ' The dividend is built as a multiple of the divisor so the
                                 ' quotient is whole. For example, xketasu 3 and yketasu 2 allow a
-                                ' multiplier up to 99, and 12 × 99 = 1188 has four digits, so the
+                                ' multiplier up to 98, and 12 × 98 = 1176 has four digits, so the
                                 ' loop draws again.
                                 qxx(C) = randsu(1, 10 ^ (xketasu - yketasu + 1) - 1) * qyy(C)
                             Loop While qxx(C) >= 10 ^ (xketasu)
